@@ -1,0 +1,553 @@
+Imports Microsoft.Win32
+
+Public Class Form1
+
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        Try
+
+            If System.IO.Directory.Exists(Application.StartupPath & "\Default") Then
+
+                CopyRegBranch() 'THE DEFAULT BLOCKED LIST DOES NOT NEED TO BE EXPORTED AGAIN. GO OUT AND LOAD IT.
+
+            Else
+
+                Me.Cursor = Cursors.WaitCursor
+                ' THIS MUST RUN BEFORE BACKUP(), WHICH EXPORTS ONE FILE PER ACCOUNT NAME IN
+                ' LISTBOX5.
+                CopyRegBranch() 'IF THERE IS NO BACKED UP DEFAULT AND THIS IS THE FIRST TIME LOADING THE APP, MAKE A BACK UP.
+                ' THIS FOLDER IS THE ONLY FIRST-RUN MARKER. ONCE IT EXISTS NO LOAD EXPORTS AGAIN,
+                ' EVEN IF LISTBOX5 WAS EMPTY THIS TIME.
+                System.IO.Directory.CreateDirectory(Application.StartupPath & "\Default") 'FOR SAFE KEEPING, MAKE A DIRECOTRY AND SAVE THE ORIGINAL BLOCKED LIST EXPORTS.
+                System.Threading.Thread.Sleep(1000)
+                backup()
+                MsgBox("A Backup of your default list has been generated", )  'NOTIFY THE USER THAT THIS IS NOW SAFE
+
+            End If
+        Catch ex As Exception
+            MsgBox("Error Generating List")
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' EXPORTS EACH ACCOUNT'S BLOCK SENDERS LIST KEY TO DEFAULT\&lt;ACCOUNT&gt;.REG WITH REGEDIT
+    ''' /E. PROCESS.START DOES NOT WAIT FOR REGEDIT TO FINISH.
+    ''' </summary>
+    Sub backup()
+        Dim dnow As Date = Now
+        Dim RegEdit As String = "C:\windows\regedit.exe"
+        Try
+
+            For Each foo As String In ListBox5.Items
+
+                If RegEdit IsNot Nothing Then
+
+                    Process.Start(RegEdit, "/e Default\" & foo & ".reg " & Chr(34) & "HKEY_CURRENT_USER\Software\Microsoft\Windows Live Mail\PerPassportSettings\" & foo & "\Junk Mail\Block Senders List" & Chr(34))
+                    Me.Cursor = Cursors.Default
+
+                End If
+            Next
+
+        Catch ex As Exception
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' FILLS LISTBOX5 WITH ACCOUNT SUBKEY NAMES, LISTBOX1 WITH THEIR BLOCK SENDERS LIST PATHS AND
+    ''' LISTBOX2 WITH EACH ENTRY'S EXCEPTION VALUE. IT ONLY APPENDS, SO CALLERS MUST CLEAR THE LISTS
+    ''' BEFORE CALLING IT AGAIN.
+    ''' </summary>
+    Private Sub CopyRegBranch()
+        Dim sKey As String
+        Dim srcKey As RegistryKey
+        Dim rkEntry
+        Dim srckey1 As RegistryKey
+        Dim skey3
+        Dim dr2 As RegistryKey
+        Try
+
+            Dim regCU As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows Live Mail")
+
+            If regCU Is Nothing Then
+
+                MsgBox("It appears that you may not have Windows Live Mail installed or you do not have a list of Blocked Senders, yet.")
+
+
+            Else
+                Try
+
+                    ' IF THIS KEY IS MISSING, REGU IS NOTHING AND THE LOOP THROWS INTO THE CATCH
+                    ' BELOW.
+                    Dim regu As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows Live Mail\PerPassportSettings")
+
+
+                    For Each foo As String In regu.GetSubKeyNames()
+                        ListBox1.Items.Add("Software\Microsoft\Windows Live Mail\PerPassportSettings\" & foo & "\Junk Mail\Block Senders List")
+                        ListBox5.Items.Add(foo)
+                    Next
+
+                    ' BOTH LISTS DROP THE SAME FIRST ACCOUNT NAME. WITH NO SUBKEYS ITEM(0) THROWS
+                    ' AND THE CATCH BELOW REPORTS IT.
+                    ListBox5.Items.Remove(ListBox5.Items.Item(0))
+                    ListBox1.Items.Remove(ListBox1.Items.Item(0))
+
+
+                    For Each sKey In ListBox1.Items
+                        srcKey = My.Computer.Registry.CurrentUser.OpenSubKey(CStr(sKey), True)
+                        If Not srcKey Is Nothing Then
+                            ListBox3.Items.Add(srcKey)
+                        End If
+                    Next
+                    For Each rkEntry In ListBox3.Items
+
+                        srckey1 = CType(rkEntry, RegistryKey)
+                        dr2 = srckey1
+                        For Each skey3 In srckey1.GetSubKeyNames
+                            ListBox4.Items.Add(skey3)
+                            dr2 = srckey1.OpenSubKey(CStr(skey3))
+                            ' EVERY ACCOUNT'S ADDRESSES GO INTO THE ONE LISTBOX2. THE LIST SHOWN,
+                            ' AND WRITTEN BACK BY BUTTON3, IS THE UNION OF ALL ACCOUNTS.
+                            ListBox2.Items.Add(dr2.GetValue("Exception"))
+                            ListBox4.Items.Clear()
+                        Next
+
+                    Next
+
+                    refreshlist()
+
+                Catch ex As Exception
+                    MsgBox("Error locating Blocked Senders List")
+                End Try
+            End If
+
+        Catch ex As Exception
+            MsgBox("Error locating locations for ID's")
+        End Try
+
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Try
+
+            ' LISTBOX2 ALLOWS MULTIPLE SELECTION. EACH REMOVE TAKES ONE SELECTED ITEM UNTIL NONE
+            ' REMAIN.
+            While ListBox2.SelectedItems.Count > 0
+
+                ListBox2.Items.Remove(ListBox2.SelectedItem)
+
+            End While
+
+            ListBox4.Items.Clear()
+            ListBox6.Items.Clear()
+            Dim ib As Byte = ListBox2.Items.Count
+            Dim px As Integer = 0
+
+            For i = 0 To ib - 1
+
+                px = i * 1
+                ListBox4.Items.Add("0000000" & px)
+
+            Next
+
+            For Each bar As String In ListBox4.Items
+
+                If bar > 9 Then
+                    ListBox6.Items.Add(bar.Substring(1))
+
+                Else
+
+
+                    ListBox6.Items.Add(bar)
+
+                End If
+
+            Next
+
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+
+
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+        Try
+
+            ' APPEND MODE: EACH EXPORT ADDS TO ANY EXISTING EXPORTED.TXT IN THE WORKING DIRECTORY.
+            ' RE-IMPORTED REPEATS ARE DROPPED BY REFRESHLIST.
+            Using sw As New System.IO.StreamWriter("Exported.txt", True)
+
+                For Each foo As String In ListBox2.Items
+                    sw.WriteLine(foo)
+                Next
+
+            End Using
+        Catch ex As Exception
+            MsgBox("Could not create Export List")
+        End Try
+
+    End Sub
+
+
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+        ofd.InitialDirectory = "./"
+        ofd.FileName = ""
+        ofd.Filter = "Text Files (*.txt) | *.txt"
+        If ofd.ShowDialog() <> DialogResult.OK Then Exit Sub
+
+        Dim str As New System.IO.StreamReader(ofd.FileName)
+        Label2.Text = ofd.FileName
+        Dim s As String = str.ReadToEnd()
+        ' CCHAR KEEPS ONLY THE FIRST CHARACTER OF NEWLINE, SO THE SPLIT IS ON THE CARRIAGE RETURN
+        ' ALONE.
+        Dim words() As String = s.Split(CChar(New String(CChar(System.Environment.NewLine), 1)))
+
+        If str IsNot Nothing Then
+
+            ListBox2.Items.AddRange(words)
+            str.Close()
+        End If
+        ListBox2.Sorted = True
+        ' SORTED WAS SET FIRST, SO REMOVEAT(0) DROPS WHATEVER SORTS FIRST, NOT A PARTICULAR LINE
+        ' OF THE FILE.
+        If Label2.Text.Contains("Exported.txt") Then
+            ListBox2.Items.RemoveAt(0)
+
+        End If
+        filterlist()
+
+    End Sub
+
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+
+        Try
+
+            For Each foo As String In ListBox5.Items
+
+                Dim regu As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows Live Mail\PerPassportSettings\" & foo & "\Junk Mail", True)
+                regu.DeleteSubKeyTree("Block Senders List")
+                regu.Close()
+
+            Next
+        Catch ex As Exception
+
+        End Try
+
+        Try
+
+            For Each foo As String In ListBox5.Items
+
+                Dim firstp As String = "/s Default\" & foo & ".reg"
+                Process.Start("regedit.exe", firstp)
+
+
+            Next
+
+        Catch ex As Exception
+
+            MsgBox("Error setting Default List")
+
+        End Try
+
+        MsgBox("Backup Restored")
+
+
+        ' COPYREGBRANCH APPENDS, SO WITHOUT THIS CLEARING THE ACCOUNTS AND ADDRESSES WOULD BE
+        ' LISTED TWICE.
+        ListBox1.Items.Clear()
+        ListBox2.Items.Clear()
+        ListBox3.Items.Clear()
+        ListBox4.Items.Clear()
+        ListBox5.Items.Clear()
+
+        ' PROCESS.START RETURNS WITHOUT WAITING FOR REGEDIT, SO THIS PAUSE IS ALL THAT SEPARATES
+        ' THE /S IMPORTS FROM THE RE-READ BELOW.
+        System.Threading.Thread.Sleep(1000)
+        CopyRegBranch()
+
+    End Sub
+
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        Application.Exit()
+    End Sub
+
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
+        Try
+            If TextBox1.Text = "" Then Exit Sub
+
+            ' A LEADING @ IS DROPPED BEFORE ADDING, AS FILTERLIST DOES FOR IMPORTED ENTRIES.
+            If TextBox1.Text.Trim.StartsWith("@") Then
+
+                TextBox1.Text = TextBox1.Text.Remove(0, 1)
+                ListBox2.Items.Add(TextBox1.Text)
+                TextBox1.Text = ""
+                ListBox2.Sorted = True
+                refreshlist()
+            Else
+
+                ListBox2.Items.Add(TextBox1.Text)
+                TextBox1.Text = ""
+                ListBox2.Sorted = True
+                refreshlist()
+
+            End If
+
+        Catch ex As Exception
+            MsgBox("Error adding address to the list")
+
+        End Try
+    End Sub
+
+    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
+        Try
+            ' KEY CODE 13 IS ENTER. THIS REPEATS BUTTON7'S ADD.
+            If Not e.KeyCode = 13 Then Exit Sub
+
+            If TextBox1.Text = "" Then Exit Sub
+
+            If TextBox1.Text.Trim.StartsWith("@") Then
+
+                TextBox1.Text = TextBox1.Text.Remove(0, 1)
+                ListBox2.Items.Add(TextBox1.Text)
+                TextBox1.Text = ""
+                ListBox2.Sorted = True
+                refreshlist()
+            Else
+
+                ListBox2.Items.Add(TextBox1.Text)
+                TextBox1.Text = ""
+                ListBox2.Sorted = True
+                refreshlist()
+
+            End If
+
+        Catch ex As Exception
+            MsgBox("Error adding address to the list")
+
+        End Try
+    End Sub
+
+    Private Sub ListBox2_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox2.DoubleClick
+        Try
+            ListBox2.Items.Remove(ListBox2.SelectedItem)
+            ListBox2.Refresh()
+            ListBox4.Items.Clear()
+            ListBox6.Items.Clear()
+            Dim ib As Byte = ListBox2.Items.Count
+            Dim px As Integer = 0
+
+            For i = 0 To ib - 1
+
+                px = i * 1
+                ListBox4.Items.Add("0000000" & px)
+
+            Next
+            For Each bar As String In ListBox4.Items
+
+                If bar > 9 Then
+                    ListBox6.Items.Add(bar.Substring(1))
+
+                Else
+
+
+                    ListBox6.Items.Add(bar)
+
+                End If
+
+            Next
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' REPLACES EVERY ACCOUNT'S BLOCK SENDERS LIST WITH LISTBOX2. ONE EXCEPTION IN THE DELETE LOOP
+    ''' ENDS IT FOR ALL LATER ACCOUNTS, AND THE WRITE LOOP STILL RUNS.
+    ''' </summary>
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+
+        Dim foo As String
+        Dim b As RegistryKey
+
+
+        Try
+
+
+            For Each foo In ListBox5.Items
+                b = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows Live Mail\PerPassportSettings\" & foo & "\Junk Mail", True)
+                b.DeleteSubKeyTree("Block Senders List")
+                b.Close()
+            Next
+
+        Catch ex As Exception
+
+        End Try
+
+        Try
+
+
+            For Each foo In ListBox5.Items
+
+                ' SETTING THE UNNAMED VALUE CREATES THE KEY, SO AN EMPTY LISTBOX2 STILL LEAVES AN
+                ' EMPTY LIST KEY.
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows Live Mail\PerPassportSettings\" & foo & "\Junk Mail\Block Senders List", "", "")
+
+                For i = 0 To ListBox2.Items.Count - 1
+
+
+                    My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows Live Mail\PerPassportSettings\" & foo & "\Junk Mail\Block Senders List\" & ListBox6.Items(i), "Exception", ListBox2.Items(i))
+                    My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows Live Mail\PerPassportSettings\" & foo & "\Junk Mail\Block Senders List\" & ListBox6.Items(i), "Flags", 1)
+
+                Next
+
+            Next
+
+        Catch ex As Exception
+            MsgBox("Error Generating Blocked List")
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' SELECTEDINDEXCHANGED COPIED THE SELECTED ENTRY INTO TEXTBOX1, SO ADDING THE TEXT AND
+    ''' REMOVING THE SELECTION REPLACES THAT ENTRY WITH THE EDITED TEXT.
+    ''' </summary>
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+        Try
+            ListBox2.Items.Add(TextBox1.Text)
+            TextBox1.Text = ""
+            ListBox2.Items.Remove(ListBox2.SelectedItem)
+            refreshlist()
+        Catch ex As Exception
+            MsgBox("Error adding address to the list")
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' EACH PASS MOVES THE LAST @ ENTRY FOUND INTO LISTBOX7, WITHOUT THE @ AND OUTER SPACES, AND
+    ''' COPIES EVERY OTHER ENTRY THERE AGAIN. ONE PASS PER ITEM REACHES EVERY @ ENTRY. THE COPIES GO
+    ''' BACK INTO LISTBOX2, SO REFRESHLIST MUST FOLLOW TO DROP THE DUPLICATES.
+    ''' </summary>
+    Sub filterlist()
+        Dim lastel As String
+        Dim yr As String
+
+        For a = 0 To ListBox2.Items.Count - 1
+
+            lastel = Nothing
+
+            For Each bar As String In ListBox2.Items
+
+                If bar.Trim.StartsWith("@") Then
+
+                    lastel = bar
+
+                Else
+                    ListBox7.Items.Add(bar)
+
+                End If
+
+            Next
+            If lastel IsNot Nothing Then
+                yr = lastel
+                lastel = lastel.Trim.Remove(0, 1)
+                ListBox7.Items.Add(lastel)
+                ListBox2.Items.Remove(yr)
+            End If
+        Next
+        For Each foo As String In ListBox7.Items
+            ListBox2.Items.Add(foo)
+        Next
+        ListBox7.Items.Clear()
+
+        refreshlist()
+    End Sub
+
+    Sub refreshlist()
+        Try
+
+            ListBox2.Sorted = True
+            Dim len As Integer = ListBox2.Items.Count
+
+
+            ' SORTING PUTS EQUAL ENTRIES NEXT TO EACH OTHER. WALKING BACKWARD MEANS EACH REMOVEAT
+            ' ONLY SHIFTS ITEMS ALREADY CHECKED. E.G. A, B, B, C LEAVES A, B, C.
+            If len > 1 Then
+
+                Dim fooo As String = ListBox2.Items(len - 1)
+
+                For a = len - 2 To 0 Step -1
+
+                    If ListBox2.Items(a) = fooo Then
+
+                        ListBox2.Items.RemoveAt(a)
+
+                    Else
+
+                        fooo = ListBox2.Items(a)
+
+                    End If
+
+                Next
+
+            End If
+
+            ListBox2.Refresh()
+            ListBox4.Items.Clear()
+            ListBox6.Items.Clear()
+            ' LISTBOX6 HOLDS ONE SUBKEY NAME PER ADDRESS, ALIGNED BY INDEX WITH LISTBOX2. BUTTON3
+            ' WRITES LISTBOX2(I) UNDER LISTBOX6(I), SO THIS MUST RUN AFTER EVERY CHANGE TO
+            ' LISTBOX2. A BYTE HOLDS 0-255; A LONGER LIST OVERFLOWS HERE AND THE CATCH LEAVES
+            ' LISTBOX6 EMPTY.
+            Dim ib As Byte = ListBox2.Items.Count
+            Dim px As Integer = 0
+
+            For i = 0 To ib - 1
+
+                px = i * 1
+                ListBox4.Items.Add("0000000" & px)
+
+            Next
+
+            ' "0000000" & I GIVES 8 CHARACTERS FOR 0-9 AND 9 FROM 10 UP. COMPARING THE STRING WITH
+            ' 9 CONVERTS IT TO A NUMBER, SO FROM 10 ON ONE ZERO IS DROPPED: 3 -> "00000003", 12 ->
+            ' "00000012", 100 -> "000000100".
+            For Each bar As String In ListBox4.Items
+
+                If bar > 9 Then
+                    ListBox6.Items.Add(bar.Substring(1))
+
+                Else
+
+
+                    ListBox6.Items.Add(bar)
+
+                End If
+
+            Next
+
+        Catch ex As Exception
+        End Try
+
+        Label1.Text = "  Total Blocked Senders Found: " & ListBox2.Items.Count
+
+    End Sub
+
+    Private Sub ListBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox2.SelectedIndexChanged
+        TextBox1.Text = ListBox2.SelectedItem
+    End Sub
+
+    Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+        Process.Start("http://www.toolmaker.example")
+    End Sub
+
+    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+        Process.Start("https://www.paypal.com/cgi-bin/webscr?cmd=_donations&business=donations@toolmaker.example&item_name=Image//www.paypal.com/cgi-bin/webscr?cmd=_donations&business=donations@toolmaker.example&item_name=WLM Blocked Sender Tool Donation Page    Thank You for your Contribution&&no_shipping=0&no_note=0&currency_code=USD&lc=US&bn=PP%2dDonationsBF&charset=UTF%2d8")
+    End Sub
+
+
+End Class
