@@ -131,13 +131,13 @@ Public Class Form1
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
 
-            ' LISTBOX2 ALLOWS MULTIPLE SELECTION. EACH REMOVE TAKES ONE SELECTED ITEM UNTIL NONE
-            ' REMAIN.
-            While ListBox2.SelectedItems.Count > 0
+            ' LISTBOX2 ALLOWS MULTIPLE SELECTION. THE SELECTED ITEMS ARE TAKEN BEFORE ANY IS REMOVED:
+            ' MONO'S LISTBOX DOES NOT MOVE THE OTHER SELECTED INDICES DOWN WHEN AN ITEM GOES.
+            For Each selected As Object In ListBox2.SelectedItems.Cast(Of Object)().ToArray()
 
-                ListBox2.Items.Remove(ListBox2.SelectedItem)
+                ListBox2.Items.Remove(selected)
 
-            End While
+            Next
 
             ListBox4.Items.Clear()
             ListBox6.Items.Clear()
