@@ -141,7 +141,7 @@ Public Class Form1
 
             ListBox4.Items.Clear()
             ListBox6.Items.Clear()
-            Dim ib As Byte = ListBox2.Items.Count
+            Dim ib As Integer = ListBox2.Items.Count
             Dim px As Integer = 0
 
             For i = 0 To ib - 1
@@ -336,7 +336,7 @@ Public Class Form1
             ListBox2.Refresh()
             ListBox4.Items.Clear()
             ListBox6.Items.Clear()
-            Dim ib As Byte = ListBox2.Items.Count
+            Dim ib As Integer = ListBox2.Items.Count
             Dim px As Integer = 0
 
             For i = 0 To ib - 1
@@ -364,8 +364,8 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' REPLACES EVERY ACCOUNT'S BLOCK SENDERS LIST WITH LISTBOX2. ONE EXCEPTION IN THE DELETE LOOP
-    ''' ENDS IT FOR ALL LATER ACCOUNTS, AND THE WRITE LOOP STILL RUNS.
+    ''' REPLACES EVERY ACCOUNT'S BLOCK SENDERS LIST WITH LISTBOX2. AN ACCOUNT WITH NO LIST TO DELETE
+    ''' DOES NOT STOP THE DELETE LOOP FOR THE LATER ACCOUNTS, AND THE WRITE LOOP STILL RUNS.
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
@@ -373,18 +373,17 @@ Public Class Form1
         Dim b As RegistryKey
 
 
-        Try
+        For Each foo In ListBox5.Items
 
-
-            For Each foo In ListBox5.Items
+            Try
                 b = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows Live Mail\PerPassportSettings\" & foo & "\Junk Mail", True)
                 b.DeleteSubKeyTree("Block Senders List")
                 b.Close()
-            Next
 
-        Catch ex As Exception
+            Catch ex As Exception
 
-        End Try
+            End Try
+        Next
 
         Try
 
@@ -501,9 +500,8 @@ Public Class Form1
             ListBox6.Items.Clear()
             ' LISTBOX6 HOLDS ONE SUBKEY NAME PER ADDRESS, ALIGNED BY INDEX WITH LISTBOX2. BUTTON3
             ' WRITES LISTBOX2(I) UNDER LISTBOX6(I), SO THIS MUST RUN AFTER EVERY CHANGE TO
-            ' LISTBOX2. A BYTE HOLDS 0-255; A LONGER LIST OVERFLOWS HERE AND THE CATCH LEAVES
-            ' LISTBOX6 EMPTY.
-            Dim ib As Byte = ListBox2.Items.Count
+            ' LISTBOX2.
+            Dim ib As Integer = ListBox2.Items.Count
             Dim px As Integer = 0
 
             For i = 0 To ib - 1

@@ -175,6 +175,31 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Sub ApplyStillReplacesTheOtherListsWhenAnAccountHasNone()
+        Seed("ann@spam.example", "bob@spam.example")
+        Dim f = Open()
+        Dim listed = f.ListBox5.Items.Cast(Of String)().ToArray()
+        Registry.CurrentUser.DeleteSubKeyTree(Accounts & listed(0) & "\Junk Mail\Block Senders List")
+        f.ListBox2.SelectedItem = "bob@spam.example"
+        f.Button1.PerformClick()
+        f.Button3.PerformClick()
+        For Each account In listed
+            Assert.Equal({"ann@spam.example"}, Exceptions(account))
+        Next
+    End Sub
+
+    <Fact>
+    Sub ApplyWritesAListOfMoreThan255Entries()
+        Seed(Enumerable.Range(0, 256).Select(Function(i) "sender" & i & "@spam.example").ToArray())
+        Dim f = Open()
+        f.Button3.PerformClick()
+        Assert.Empty(Messages)
+        For Each account As String In f.ListBox5.Items
+            Assert.Equal(256, Exceptions(account).Distinct().Count())
+        Next
+    End Sub
+
+    <Fact>
     Sub CloseEndsTheProgram()
         Seed("ann@spam.example")
         Dim f = Open()
