@@ -51,8 +51,11 @@ Public Class Form1Tests
     Sub Answer()
         For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot Form).ToList()
             Dim text = dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            If text IsNot Nothing Then Messages.Add(CStr(text.GetValue(dialog)))
-            If ImportFile IsNot Nothing Then dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = ImportFile
+            If text IsNot Nothing Then
+                Messages.Add(CStr(text.GetValue(dialog)))
+            ElseIf ImportFile IsNot Nothing Then
+                dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = ImportFile
+            End If
             dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK" OrElse b.Text = "Open").PerformClick()
         Next
     End Sub
