@@ -169,6 +169,8 @@ Public Class Form1
 
         End Try
 
+        Label1.Text = "  Total Blocked Senders Found: " & ListBox2.Items.Count
+
     End Sub
 
 
@@ -361,6 +363,7 @@ Public Class Form1
         Catch ex As Exception
 
         End Try
+        Label1.Text = "  Total Blocked Senders Found: " & ListBox2.Items.Count
     End Sub
 
     ''' <summary>

@@ -138,9 +138,11 @@ Public Class Form1Tests
         f.ListBox2.SetSelected(2, True)
         f.Button1.PerformClick()
         Assert.Equal({"b@spam.example", "d@spam.example"}, Listed(f.ListBox2))
+        Assert.Equal("  Total Blocked Senders Found: 2", f.Label1.Text)
         f.ListBox2.SetSelected(1, True)
         Raise(f.ListBox2, "OnDoubleClick", EventArgs.Empty)
         Assert.Equal({"b@spam.example"}, Listed(f.ListBox2))
+        Assert.Equal("  Total Blocked Senders Found: 1", f.Label1.Text)
     End Sub
 
     <Fact>
