@@ -110,8 +110,10 @@ Public Class Form1
                             ' EVERY ACCOUNT'S ADDRESSES GO INTO THE ONE LISTBOX2. THE LIST SHOWN,
                             ' AND WRITTEN BACK BY BUTTON3, IS THE UNION OF ALL ACCOUNTS.
                             ListBox2.Items.Add(dr2.GetValue("Exception"))
+                            dr2.Close()
                             ListBox4.Items.Clear()
                         Next
+                        srckey1.Close()
 
                     Next
 
@@ -283,7 +285,7 @@ Public Class Form1
             ' A LEADING @ IS DROPPED BEFORE ADDING, AS FILTERLIST DOES FOR IMPORTED ENTRIES.
             If TextBox1.Text.Trim.StartsWith("@") Then
 
-                TextBox1.Text = TextBox1.Text.Remove(0, 1)
+                TextBox1.Text = TextBox1.Text.Trim.Remove(0, 1)
                 ListBox2.Items.Add(TextBox1.Text)
                 TextBox1.Text = ""
                 ListBox2.Sorted = True
@@ -312,7 +314,7 @@ Public Class Form1
 
             If TextBox1.Text.Trim.StartsWith("@") Then
 
-                TextBox1.Text = TextBox1.Text.Remove(0, 1)
+                TextBox1.Text = TextBox1.Text.Trim.Remove(0, 1)
                 ListBox2.Items.Add(TextBox1.Text)
                 TextBox1.Text = ""
                 ListBox2.Sorted = True
