@@ -204,9 +204,8 @@ Public Class Form1
         Dim str As New System.IO.StreamReader(ofd.FileName)
         Label2.Text = ofd.FileName
         Dim s As String = str.ReadToEnd()
-        ' CCHAR KEEPS ONLY THE FIRST CHARACTER OF NEWLINE, SO THE SPLIT IS ON THE CARRIAGE RETURN
-        ' ALONE.
-        Dim words() As String = s.Split(CChar(New String(CChar(System.Environment.NewLine), 1)))
+        ' LINES END IN CR LF (WINDOWS) OR IN LF ALONE.
+        Dim words() As String = s.Split({vbCrLf, vbLf}, StringSplitOptions.None)
 
         If str IsNot Nothing Then
 

@@ -156,7 +156,7 @@ Public Class Form1Tests
     <Fact>
     Sub ImportAddsTheChosenFilesLinesWithoutAtsOrRepeats()
         ImportFile = IO.Path.GetFullPath("import.txt")
-        IO.File.WriteAllText(ImportFile, String.Join(Environment.NewLine, {"@dan@spam.example", "ann@spam.example", "bob@spam.example"}))
+        IO.File.WriteAllText(ImportFile, String.Join(vbCrLf, {"@dan@spam.example", "ann@spam.example", "bob@spam.example"}))
         Seed("ann@spam.example")
         Dim f = Open()
         f.Button6.PerformClick()
