@@ -31,8 +31,9 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' EXPORTS EACH ACCOUNT'S BLOCK SENDERS LIST KEY TO DEFAULT\&lt;ACCOUNT&gt;.REG WITH REGEDIT
-    ''' /E. PROCESS.START DOES NOT WAIT FOR REGEDIT TO FINISH.
+    ''' EXPORTS EACH ACCOUNT'S BLOCK SENDERS LIST KEY TO DEFAULT\&lt;ACCOUNT&gt;.REG BESIDE THE PROGRAM
+    ''' WITH REGEDIT /E. PROCESS.START DOES NOT WAIT FOR REGEDIT TO FINISH. IF REGEDIT CAN'T BE STARTED,
+    ''' THE DEFAULT FOLDER GOES AGAIN, SO THE NEXT LOAD RETRIES, AND THE ERROR GOES TO THE CALLER.
     ''' </summary>
     Sub backup()
         Dim dnow As Date = Now
@@ -43,13 +44,15 @@ Public Class Form1
 
                 If RegEdit IsNot Nothing Then
 
-                    Process.Start(RegEdit, "/e Default\" & foo & ".reg " & Chr(34) & "HKEY_CURRENT_USER\Software\Microsoft\Windows Live Mail\PerPassportSettings\" & foo & "\Junk Mail\Block Senders List" & Chr(34))
+                    Process.Start(RegEdit, "/e " & Chr(34) & Application.StartupPath & "\Default\" & foo & ".reg" & Chr(34) & " " & Chr(34) & "HKEY_CURRENT_USER\Software\Microsoft\Windows Live Mail\PerPassportSettings\" & foo & "\Junk Mail\Block Senders List" & Chr(34))
                     Me.Cursor = Cursors.Default
 
                 End If
             Next
 
         Catch ex As Exception
+            System.IO.Directory.Delete(Application.StartupPath & "\Default", True)
+            Throw
         End Try
 
     End Sub
@@ -226,25 +229,25 @@ Public Class Form1
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
-        Try
+        ' AN ACCOUNT WITH NO LIST TO DELETE DOES NOT STOP THE DELETES FOR THE LATER ACCOUNTS.
+        For Each foo As String In ListBox5.Items
 
-            For Each foo As String In ListBox5.Items
-
+            Try
                 Dim regu As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows Live Mail\PerPassportSettings\" & foo & "\Junk Mail", True)
                 regu.DeleteSubKeyTree("Block Senders List")
                 regu.Close()
 
-            Next
-        Catch ex As Exception
+            Catch ex As Exception
 
-        End Try
+            End Try
+        Next
 
         Try
 
             For Each foo As String In ListBox5.Items
 
-                Dim firstp As String = "/s Default\" & foo & ".reg"
-                Process.Start("regedit.exe", firstp)
+                Dim firstp As String = "/s " & Chr(34) & Application.StartupPath & "\Default\" & foo & ".reg" & Chr(34)
+                Process.Start("regedit.exe", firstp).WaitForExit()
 
 
             Next
@@ -266,8 +269,7 @@ Public Class Form1
         ListBox4.Items.Clear()
         ListBox5.Items.Clear()
 
-        ' PROCESS.START RETURNS WITHOUT WAITING FOR REGEDIT, SO THIS PAUSE IS ALL THAT SEPARATES
-        ' THE /S IMPORTS FROM THE RE-READ BELOW.
+        ' EACH REGEDIT /S IMPORT WAS WAITED FOR ABOVE, SO THE RE-READ BELOW SEES THE RESTORED LISTS.
         System.Threading.Thread.Sleep(1000)
         CopyRegBranch()
 

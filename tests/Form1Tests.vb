@@ -5,6 +5,8 @@ Public Class Form1Tests
 
     Const Mail As String = "Software\Microsoft\Windows Live Mail"
     Const Accounts As String = Mail & "\PerPassportSettings\"
+    ' WHERE STUBS/INSTALL PUTS THE REGEDIT STAND-IN, AND C:\WINDOWS\REGEDIT.EXE LEADS UNDER MONO.
+    Const RegEdit As String = "/windows/regedit.exe"
     ReadOnly DefaultFolder As String = IO.Path.Combine(Application.StartupPath, "Default")
     ReadOnly Messages As New List(Of String)
     ReadOnly Answerer As New Timer With {.Interval = 50}
@@ -21,10 +23,8 @@ Public Class Form1Tests
         Answerer.Dispose()
         If Form IsNot Nothing Then Form.Dispose()
         Registry.CurrentUser.DeleteSubKeyTree(Mail, False)
-        If IO.Directory.Exists(DefaultFolder) Then IO.Directory.Delete(DefaultFolder)
-        For Each file In IO.Directory.GetFiles(".", "Default*.reg").Concat({"Exported.txt"})
-            IO.File.Delete(file)
-        Next
+        If IO.Directory.Exists(DefaultFolder) Then IO.Directory.Delete(DefaultFolder, True)
+        IO.File.Delete("Exported.txt")
     End Sub
 
     ' EVERY ACCOUNT GETS THE SAME LIST, SO WHICHEVER ONE THE LOAD DROPS, THE OTHERS SHOW IT.
@@ -79,7 +79,8 @@ Public Class Form1Tests
     End Function
 
     ' REGEDIT RUNS ON ITS OWN, SO ITS FILE IS WAITED FOR.
-    Shared Function Exported(file As String, address As String) As Boolean
+    Function Exported(account As String, address As String) As Boolean
+        Dim file = IO.Path.Combine(DefaultFolder, account & ".reg")
         Dim until = Now.AddSeconds(10)
         Do Until Now > until
             If IO.File.Exists(file) AndAlso IO.File.ReadAllText(file).Contains(Chr(34) & address & Chr(34)) Then Return True
@@ -219,12 +220,21 @@ Public Class Form1Tests
     Sub FirstStartBacksUpEachAccountsListWithRegedit()
         IO.Directory.Delete(DefaultFolder)
         Seed("ann@spam.example", "zed@spam.example")
+        ' WITHOUT REGEDIT NO BACKUP IS MADE, AND THE NEXT START TRIES AGAIN.
+        IO.File.Move(RegEdit, RegEdit & ".off")
+        Try
+            Open().Dispose()
+        Finally
+            IO.File.Move(RegEdit & ".off", RegEdit)
+        End Try
+        Assert.Equal({"Error Generating List"}, Messages)
+        Assert.False(IO.Directory.Exists(DefaultFolder))
+        Messages.Clear()
         Dim f = Open()
         Assert.Equal({"A Backup of your default list has been generated"}, Messages)
         Assert.True(IO.Directory.Exists(DefaultFolder))
         For Each account As String In f.ListBox5.Items
-            ' THE UNQUOTED DEFAULT\<ACCOUNT>.REG REACHES REGEDIT AS DEFAULT<ACCOUNT>.REG UNDER MONO.
-            Assert.True(Exported("Default" & account & ".reg", "zed@spam.example"))
+            Assert.True(Exported(account, "zed@spam.example"))
         Next
     End Sub
 
@@ -234,12 +244,17 @@ Public Class Form1Tests
         Seed("ann@spam.example", "zed@spam.example")
         Dim f = Open()
         For Each account As String In f.ListBox5.Items
-            Assert.True(Exported("Default" & account & ".reg", "zed@spam.example"))
+            Assert.True(Exported(account, "zed@spam.example"))
         Next
         f.TextBox1.Text = "carl@spam.example"
         f.Button7.PerformClick()
         f.Button3.PerformClick()
+        ' ONE ACCOUNT'S LIST IS GONE, AND THE OPEN-FILE DIALOG MAY HAVE MOVED THE WORKING DIRECTORY.
+        Registry.CurrentUser.DeleteSubKeyTree(Accounts & f.ListBox5.Items(0) & "\Junk Mail\Block Senders List")
+        Dim home = Environment.CurrentDirectory
+        Environment.CurrentDirectory = IO.Path.GetTempPath()
         f.Button2.PerformClick()
+        Environment.CurrentDirectory = home
         Assert.Contains("Backup Restored", Messages)
         Assert.Equal({"ann@spam.example", "zed@spam.example"}, Listed(f.ListBox2))
         For Each account As String In f.ListBox5.Items
