@@ -270,7 +270,6 @@ Public Class Form1
         ListBox5.Items.Clear()
 
         ' EACH REGEDIT /S IMPORT WAS WAITED FOR ABOVE, SO THE RE-READ BELOW SEES THE RESTORED LISTS.
-        System.Threading.Thread.Sleep(1000)
         CopyRegBranch()
 
     End Sub
