@@ -40,11 +40,11 @@ Public Class Form1
         Dim RegEdit As String = "C:\windows\regedit.exe"
         Try
 
-            For Each foo As String In ListBox5.Items
+            For Each account As String In ListBox5.Items
 
                 If RegEdit IsNot Nothing Then
 
-                    Process.Start(RegEdit, "/e " & Chr(34) & Application.StartupPath & "\Default\" & foo & ".reg" & Chr(34) & " " & Chr(34) & "HKEY_CURRENT_USER\Software\Microsoft\Windows Live Mail\PerPassportSettings\" & foo & "\Junk Mail\Block Senders List" & Chr(34))
+                    Process.Start(RegEdit, "/e " & Chr(34) & Application.StartupPath & "\Default\" & account & ".reg" & Chr(34) & " " & Chr(34) & "HKEY_CURRENT_USER\Software\Microsoft\Windows Live Mail\PerPassportSettings\" & account & "\Junk Mail\Block Senders List" & Chr(34))
                     Me.Cursor = Cursors.Default
 
                 End If
@@ -63,17 +63,17 @@ Public Class Form1
     ''' BEFORE CALLING IT AGAIN.
     ''' </summary>
     Private Sub CopyRegBranch()
-        Dim sKey As String
+        Dim listPath As String
         Dim srcKey As RegistryKey
         Dim rkEntry
         Dim srckey1 As RegistryKey
-        Dim skey3
-        Dim dr2 As RegistryKey
+        Dim entryName
+        Dim entryKey As RegistryKey
         Try
 
-            Dim regCU As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows Live Mail")
+            Dim mailKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows Live Mail")
 
-            If regCU Is Nothing Then
+            If mailKey Is Nothing Then
 
                 MsgBox("It appears that you may not have Windows Live Mail installed or you do not have a list of Blocked Senders, yet.")
 
@@ -81,14 +81,14 @@ Public Class Form1
             Else
                 Try
 
-                    ' IF THIS KEY IS MISSING, REGU IS NOTHING AND THE LOOP THROWS INTO THE CATCH
+                    ' IF THIS KEY IS MISSING, ACCOUNTSKEY IS NOTHING AND THE LOOP THROWS INTO THE CATCH
                     ' BELOW.
-                    Dim regu As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows Live Mail\PerPassportSettings")
+                    Dim accountsKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows Live Mail\PerPassportSettings")
 
 
-                    For Each foo As String In regu.GetSubKeyNames()
-                        ListBox1.Items.Add("Software\Microsoft\Windows Live Mail\PerPassportSettings\" & foo & "\Junk Mail\Block Senders List")
-                        ListBox5.Items.Add(foo)
+                    For Each account As String In accountsKey.GetSubKeyNames()
+                        ListBox1.Items.Add("Software\Microsoft\Windows Live Mail\PerPassportSettings\" & account & "\Junk Mail\Block Senders List")
+                        ListBox5.Items.Add(account)
                     Next
 
                     ' BOTH LISTS DROP THE SAME FIRST ACCOUNT NAME. WITH NO SUBKEYS ITEM(0) THROWS
@@ -97,8 +97,8 @@ Public Class Form1
                     ListBox1.Items.Remove(ListBox1.Items.Item(0))
 
 
-                    For Each sKey In ListBox1.Items
-                        srcKey = My.Computer.Registry.CurrentUser.OpenSubKey(CStr(sKey), True)
+                    For Each listPath In ListBox1.Items
+                        srcKey = My.Computer.Registry.CurrentUser.OpenSubKey(CStr(listPath), True)
                         If Not srcKey Is Nothing Then
                             ListBox3.Items.Add(srcKey)
                         End If
@@ -106,14 +106,14 @@ Public Class Form1
                     For Each rkEntry In ListBox3.Items
 
                         srckey1 = CType(rkEntry, RegistryKey)
-                        dr2 = srckey1
-                        For Each skey3 In srckey1.GetSubKeyNames
-                            ListBox4.Items.Add(skey3)
-                            dr2 = srckey1.OpenSubKey(CStr(skey3))
+                        entryKey = srckey1
+                        For Each entryName In srckey1.GetSubKeyNames
+                            ListBox4.Items.Add(entryName)
+                            entryKey = srckey1.OpenSubKey(CStr(entryName))
                             ' EVERY ACCOUNT'S ADDRESSES GO INTO THE ONE LISTBOX2. THE LIST SHOWN,
                             ' AND WRITTEN BACK BY BUTTON3, IS THE UNION OF ALL ACCOUNTS.
-                            ListBox2.Items.Add(dr2.GetValue("Exception"))
-                            dr2.Close()
+                            ListBox2.Items.Add(entryKey.GetValue("Exception"))
+                            entryKey.Close()
                             ListBox4.Items.Clear()
                         Next
                         srckey1.Close()
@@ -146,25 +146,25 @@ Public Class Form1
 
             ListBox4.Items.Clear()
             ListBox6.Items.Clear()
-            Dim ib As Integer = ListBox2.Items.Count
+            Dim entryCount As Integer = ListBox2.Items.Count
             Dim px As Integer = 0
 
-            For i = 0 To ib - 1
+            For i = 0 To entryCount - 1
 
                 px = i * 1
                 ListBox4.Items.Add("0000000" & px)
 
             Next
 
-            For Each bar As String In ListBox4.Items
+            For Each paddedIndex As String In ListBox4.Items
 
-                If bar > 9 Then
-                    ListBox6.Items.Add(bar.Substring(1))
+                If paddedIndex > 9 Then
+                    ListBox6.Items.Add(paddedIndex.Substring(1))
 
                 Else
 
 
-                    ListBox6.Items.Add(bar)
+                    ListBox6.Items.Add(paddedIndex)
 
                 End If
 
@@ -186,8 +186,8 @@ Public Class Form1
             ' RE-IMPORTED REPEATS ARE DROPPED BY REFRESHLIST.
             Using sw As New System.IO.StreamWriter("Exported.txt", True)
 
-                For Each foo As String In ListBox2.Items
-                    sw.WriteLine(foo)
+                For Each address As String In ListBox2.Items
+                    sw.WriteLine(address)
                 Next
 
             End Using
@@ -204,16 +204,16 @@ Public Class Form1
         ofd.Filter = "Text Files (*.txt) | *.txt"
         If ofd.ShowDialog() <> DialogResult.OK Then Exit Sub
 
-        Dim str As New System.IO.StreamReader(ofd.FileName)
+        Dim reader As New System.IO.StreamReader(ofd.FileName)
         Label2.Text = ofd.FileName
-        Dim s As String = str.ReadToEnd()
+        Dim content As String = reader.ReadToEnd()
         ' LINES END IN CR LF (WINDOWS) OR IN LF ALONE.
-        Dim words() As String = s.Split({vbCrLf, vbLf}, StringSplitOptions.None)
+        Dim lines() As String = content.Split({vbCrLf, vbLf}, StringSplitOptions.None)
 
-        If str IsNot Nothing Then
+        If reader IsNot Nothing Then
 
-            ListBox2.Items.AddRange(words)
-            str.Close()
+            ListBox2.Items.AddRange(lines)
+            reader.Close()
         End If
         ListBox2.Sorted = True
         ' SORTED WAS SET FIRST, SO REMOVEAT(0) DROPS WHATEVER SORTS FIRST, NOT A PARTICULAR LINE
@@ -230,12 +230,12 @@ Public Class Form1
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
         ' AN ACCOUNT WITH NO LIST TO DELETE DOES NOT STOP THE DELETES FOR THE LATER ACCOUNTS.
-        For Each foo As String In ListBox5.Items
+        For Each account As String In ListBox5.Items
 
             Try
-                Dim regu As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows Live Mail\PerPassportSettings\" & foo & "\Junk Mail", True)
-                regu.DeleteSubKeyTree("Block Senders List")
-                regu.Close()
+                Dim junkMailKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows Live Mail\PerPassportSettings\" & account & "\Junk Mail", True)
+                junkMailKey.DeleteSubKeyTree("Block Senders List")
+                junkMailKey.Close()
 
             Catch ex As Exception
 
@@ -244,10 +244,10 @@ Public Class Form1
 
         Try
 
-            For Each foo As String In ListBox5.Items
+            For Each account As String In ListBox5.Items
 
-                Dim firstp As String = "/s " & Chr(34) & Application.StartupPath & "\Default\" & foo & ".reg" & Chr(34)
-                Process.Start("regedit.exe", firstp).WaitForExit()
+                Dim arguments As String = "/s " & Chr(34) & Application.StartupPath & "\Default\" & account & ".reg" & Chr(34)
+                Process.Start("regedit.exe", arguments).WaitForExit()
 
 
             Next
@@ -340,24 +340,24 @@ Public Class Form1
             ListBox2.Refresh()
             ListBox4.Items.Clear()
             ListBox6.Items.Clear()
-            Dim ib As Integer = ListBox2.Items.Count
+            Dim entryCount As Integer = ListBox2.Items.Count
             Dim px As Integer = 0
 
-            For i = 0 To ib - 1
+            For i = 0 To entryCount - 1
 
                 px = i * 1
                 ListBox4.Items.Add("0000000" & px)
 
             Next
-            For Each bar As String In ListBox4.Items
+            For Each paddedIndex As String In ListBox4.Items
 
-                If bar > 9 Then
-                    ListBox6.Items.Add(bar.Substring(1))
+                If paddedIndex > 9 Then
+                    ListBox6.Items.Add(paddedIndex.Substring(1))
 
                 Else
 
 
-                    ListBox6.Items.Add(bar)
+                    ListBox6.Items.Add(paddedIndex)
 
                 End If
 
@@ -374,16 +374,16 @@ Public Class Form1
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
-        Dim foo As String
-        Dim b As RegistryKey
+        Dim account As String
+        Dim junkMailKey As RegistryKey
 
 
-        For Each foo In ListBox5.Items
+        For Each account In ListBox5.Items
 
             Try
-                b = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows Live Mail\PerPassportSettings\" & foo & "\Junk Mail", True)
-                b.DeleteSubKeyTree("Block Senders List")
-                b.Close()
+                junkMailKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows Live Mail\PerPassportSettings\" & account & "\Junk Mail", True)
+                junkMailKey.DeleteSubKeyTree("Block Senders List")
+                junkMailKey.Close()
 
             Catch ex As Exception
 
@@ -393,17 +393,17 @@ Public Class Form1
         Try
 
 
-            For Each foo In ListBox5.Items
+            For Each account In ListBox5.Items
 
                 ' SETTING THE UNNAMED VALUE CREATES THE KEY, SO AN EMPTY LISTBOX2 STILL LEAVES AN
                 ' EMPTY LIST KEY.
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows Live Mail\PerPassportSettings\" & foo & "\Junk Mail\Block Senders List", "", "")
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows Live Mail\PerPassportSettings\" & account & "\Junk Mail\Block Senders List", "", "")
 
                 For i = 0 To ListBox2.Items.Count - 1
 
 
-                    My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows Live Mail\PerPassportSettings\" & foo & "\Junk Mail\Block Senders List\" & ListBox6.Items(i), "Exception", ListBox2.Items(i))
-                    My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows Live Mail\PerPassportSettings\" & foo & "\Junk Mail\Block Senders List\" & ListBox6.Items(i), "Flags", 1)
+                    My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows Live Mail\PerPassportSettings\" & account & "\Junk Mail\Block Senders List\" & ListBox6.Items(i), "Exception", ListBox2.Items(i))
+                    My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows Live Mail\PerPassportSettings\" & account & "\Junk Mail\Block Senders List\" & ListBox6.Items(i), "Flags", 1)
 
                 Next
 
@@ -437,34 +437,34 @@ Public Class Form1
     ''' BACK INTO LISTBOX2, SO REFRESHLIST MUST FOLLOW TO DROP THE DUPLICATES.
     ''' </summary>
     Sub filterlist()
-        Dim lastel As String
+        Dim lastAtEntry As String
         Dim yr As String
 
         For a = 0 To ListBox2.Items.Count - 1
 
-            lastel = Nothing
+            lastAtEntry = Nothing
 
-            For Each bar As String In ListBox2.Items
+            For Each entry As String In ListBox2.Items
 
-                If bar.Trim.StartsWith("@") Then
+                If entry.Trim.StartsWith("@") Then
 
-                    lastel = bar
+                    lastAtEntry = entry
 
                 Else
-                    ListBox7.Items.Add(bar)
+                    ListBox7.Items.Add(entry)
 
                 End If
 
             Next
-            If lastel IsNot Nothing Then
-                yr = lastel
-                lastel = lastel.Trim.Remove(0, 1)
-                ListBox7.Items.Add(lastel)
+            If lastAtEntry IsNot Nothing Then
+                yr = lastAtEntry
+                lastAtEntry = lastAtEntry.Trim.Remove(0, 1)
+                ListBox7.Items.Add(lastAtEntry)
                 ListBox2.Items.Remove(yr)
             End If
         Next
-        For Each foo As String In ListBox7.Items
-            ListBox2.Items.Add(foo)
+        For Each entry As String In ListBox7.Items
+            ListBox2.Items.Add(entry)
         Next
         ListBox7.Items.Clear()
 
@@ -475,24 +475,24 @@ Public Class Form1
         Try
 
             ListBox2.Sorted = True
-            Dim len As Integer = ListBox2.Items.Count
+            Dim count As Integer = ListBox2.Items.Count
 
 
             ' SORTING PUTS EQUAL ENTRIES NEXT TO EACH OTHER. WALKING BACKWARD MEANS EACH REMOVEAT
             ' ONLY SHIFTS ITEMS ALREADY CHECKED. E.G. A, B, B, C LEAVES A, B, C.
-            If len > 1 Then
+            If count > 1 Then
 
-                Dim fooo As String = ListBox2.Items(len - 1)
+                Dim previous As String = ListBox2.Items(count - 1)
 
-                For a = len - 2 To 0 Step -1
+                For a = count - 2 To 0 Step -1
 
-                    If ListBox2.Items(a) = fooo Then
+                    If ListBox2.Items(a) = previous Then
 
                         ListBox2.Items.RemoveAt(a)
 
                     Else
 
-                        fooo = ListBox2.Items(a)
+                        previous = ListBox2.Items(a)
 
                     End If
 
@@ -506,10 +506,10 @@ Public Class Form1
             ' LISTBOX6 HOLDS ONE SUBKEY NAME PER ADDRESS, ALIGNED BY INDEX WITH LISTBOX2. BUTTON3
             ' WRITES LISTBOX2(I) UNDER LISTBOX6(I), SO THIS MUST RUN AFTER EVERY CHANGE TO
             ' LISTBOX2.
-            Dim ib As Integer = ListBox2.Items.Count
+            Dim entryCount As Integer = ListBox2.Items.Count
             Dim px As Integer = 0
 
-            For i = 0 To ib - 1
+            For i = 0 To entryCount - 1
 
                 px = i * 1
                 ListBox4.Items.Add("0000000" & px)
@@ -519,15 +519,15 @@ Public Class Form1
             ' "0000000" & I GIVES 8 CHARACTERS FOR 0-9 AND 9 FROM 10 UP. COMPARING THE STRING WITH
             ' 9 CONVERTS IT TO A NUMBER, SO FROM 10 ON ONE ZERO IS DROPPED: 3 -> "00000003", 12 ->
             ' "00000012", 100 -> "000000100".
-            For Each bar As String In ListBox4.Items
+            For Each paddedIndex As String In ListBox4.Items
 
-                If bar > 9 Then
-                    ListBox6.Items.Add(bar.Substring(1))
+                If paddedIndex > 9 Then
+                    ListBox6.Items.Add(paddedIndex.Substring(1))
 
                 Else
 
 
-                    ListBox6.Items.Add(bar)
+                    ListBox6.Items.Add(paddedIndex)
 
                 End If
 
