@@ -21,7 +21,7 @@ Public Class Form1
                 System.IO.Directory.CreateDirectory(Application.StartupPath & "\Default") 'FOR SAFE KEEPING, MAKE A DIRECOTRY AND SAVE THE ORIGINAL BLOCKED LIST EXPORTS.
                 System.Threading.Thread.Sleep(1000)
                 backup()
-                MsgBox("A Backup of your default list has been generated", )  'NOTIFY THE USER THAT THIS IS NOW SAFE
+                MsgBox("A Backup of your default list has been generated")  'NOTIFY THE USER THAT THIS IS NOW SAFE
 
             End If
         Catch ex As Exception
@@ -36,7 +36,6 @@ Public Class Form1
     ''' THE DEFAULT FOLDER GOES AGAIN, SO THE NEXT LOAD RETRIES, AND THE ERROR GOES TO THE CALLER.
     ''' </summary>
     Sub backup()
-        Dim dnow As Date = Now
         Dim RegEdit As String = "C:\windows\regedit.exe"
         Try
 
@@ -64,10 +63,8 @@ Public Class Form1
     ''' </summary>
     Private Sub CopyRegBranch()
         Dim listPath As String
-        Dim srcKey As RegistryKey
-        Dim rkEntry
-        Dim srckey1 As RegistryKey
-        Dim entryName
+        Dim listKey As RegistryKey
+        Dim entryName As String
         Dim entryKey As RegistryKey
         Try
 
@@ -98,25 +95,23 @@ Public Class Form1
 
 
                     For Each listPath In ListBox1.Items
-                        srcKey = My.Computer.Registry.CurrentUser.OpenSubKey(CStr(listPath), True)
-                        If Not srcKey Is Nothing Then
-                            ListBox3.Items.Add(srcKey)
+                        listKey = My.Computer.Registry.CurrentUser.OpenSubKey(listPath, True)
+                        If Not listKey Is Nothing Then
+                            ListBox3.Items.Add(listKey)
                         End If
                     Next
-                    For Each rkEntry In ListBox3.Items
+                    For Each listKey In ListBox3.Items
 
-                        srckey1 = CType(rkEntry, RegistryKey)
-                        entryKey = srckey1
-                        For Each entryName In srckey1.GetSubKeyNames
+                        For Each entryName In listKey.GetSubKeyNames
                             ListBox4.Items.Add(entryName)
-                            entryKey = srckey1.OpenSubKey(CStr(entryName))
+                            entryKey = listKey.OpenSubKey(entryName)
                             ' EVERY ACCOUNT'S ADDRESSES GO INTO THE ONE LISTBOX2. THE LIST SHOWN,
                             ' AND WRITTEN BACK BY BUTTON3, IS THE UNION OF ALL ACCOUNTS.
                             ListBox2.Items.Add(entryKey.GetValue("Exception"))
                             entryKey.Close()
                             ListBox4.Items.Clear()
                         Next
-                        srckey1.Close()
+                        listKey.Close()
 
                     Next
 
@@ -147,12 +142,10 @@ Public Class Form1
             ListBox4.Items.Clear()
             ListBox6.Items.Clear()
             Dim entryCount As Integer = ListBox2.Items.Count
-            Dim px As Integer = 0
 
             For i = 0 To entryCount - 1
 
-                px = i * 1
-                ListBox4.Items.Add("0000000" & px)
+                ListBox4.Items.Add("0000000" & i)
 
             Next
 
@@ -341,12 +334,10 @@ Public Class Form1
             ListBox4.Items.Clear()
             ListBox6.Items.Clear()
             Dim entryCount As Integer = ListBox2.Items.Count
-            Dim px As Integer = 0
 
             For i = 0 To entryCount - 1
 
-                px = i * 1
-                ListBox4.Items.Add("0000000" & px)
+                ListBox4.Items.Add("0000000" & i)
 
             Next
             For Each paddedIndex As String In ListBox4.Items
@@ -438,7 +429,6 @@ Public Class Form1
     ''' </summary>
     Sub filterlist()
         Dim lastAtEntry As String
-        Dim yr As String
 
         For a = 0 To ListBox2.Items.Count - 1
 
@@ -457,10 +447,8 @@ Public Class Form1
 
             Next
             If lastAtEntry IsNot Nothing Then
-                yr = lastAtEntry
-                lastAtEntry = lastAtEntry.Trim.Remove(0, 1)
-                ListBox7.Items.Add(lastAtEntry)
-                ListBox2.Items.Remove(yr)
+                ListBox7.Items.Add(lastAtEntry.Trim.Remove(0, 1))
+                ListBox2.Items.Remove(lastAtEntry)
             End If
         Next
         For Each entry As String In ListBox7.Items
@@ -507,12 +495,10 @@ Public Class Form1
             ' WRITES LISTBOX2(I) UNDER LISTBOX6(I), SO THIS MUST RUN AFTER EVERY CHANGE TO
             ' LISTBOX2.
             Dim entryCount As Integer = ListBox2.Items.Count
-            Dim px As Integer = 0
 
             For i = 0 To entryCount - 1
 
-                px = i * 1
-                ListBox4.Items.Add("0000000" & px)
+                ListBox4.Items.Add("0000000" & i)
 
             Next
 
