@@ -300,8 +300,8 @@ Public Class Form1
 
     Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
         Try
-            ' KEY CODE 13 IS ENTER. THIS REPEATS BUTTON7'S ADD.
-            If Not e.KeyCode = 13 Then Exit Sub
+            ' THIS REPEATS BUTTON7'S ADD.
+            If Not e.KeyCode = Keys.Enter Then Exit Sub
 
             If TextBox1.Text = "" Then Exit Sub
 
